@@ -1,0 +1,171 @@
+Imports Microsoft.Win32
+
+' Drives frmMain as the program does: controls found by name, Text set, a site selected, PerformClick.
+Public Class FrmMainTests
+    Implements IDisposable
+
+    Const KeyPath As String = "Software\WELSAVEX\SocialPoster"
+
+    ' No test reads values another test saved.
+    Public Sub New()
+        Registry.CurrentUser.DeleteSubKeyTree(KeyPath, False)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Registry.CurrentUser.DeleteSubKeyTree(KeyPath, False)
+    End Sub
+
+    Private Shared Function Open() As Form
+        Dim f As New SocialSubmit.frmMain
+        f.Show()
+        Application.DoEvents()
+        Return f
+    End Function
+
+    Private Shared Function Ctl(f As Form, name As String) As Control
+        Return f.Controls.Find(name, True)(0)
+    End Function
+
+    Private Shared Sub Fill(f As Form, url As String, title As String, desc As String, tags As String)
+        Ctl(f, "txtURL").Text = url
+        Ctl(f, "txtTitle").Text = title
+        Ctl(f, "txtDesc").Text = desc
+        Ctl(f, "txtTags").Text = tags
+    End Sub
+
+    Private Shared Function Fields(f As Form) As String()
+        Return {Ctl(f, "txtURL").Text, Ctl(f, "txtTitle").Text, Ctl(f, "txtDesc").Text, Ctl(f, "txtTags").Text}
+    End Function
+
+    Private Shared Function Saved() As String()
+        Using k = Registry.CurrentUser.OpenSubKey(KeyPath)
+            Return {k.GetValue("Url"), k.GetValue("Title"), k.GetValue("Body"), k.GetValue("Tags")}
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub StartListsSitesAndLoadsSavedValues()
+        Using f = Open()
+            Dim lst = CType(Ctl(f, "lstMedia"), ListBox)
+            Assert.Equal("Social Poster", f.Text)
+            Assert.Equal(30, lst.Items.Count)
+            Assert.Equal({"Digg", "Propeller", "Reddit", "Del.icio.us"}, lst.Items.Cast(Of String).Take(4))
+            Assert.Equal("Yahoo!", lst.Items(29))
+            Assert.Equal(0, lst.SelectedIndex)
+            Assert.Equal({"", "", "", ""}, Fields(f))
+            Assert.False(Ctl(f, "cmdGo").Enabled)
+        End Using
+
+        Using k = Registry.CurrentUser.CreateSubKey(KeyPath)
+            k.SetValue("Url", "http://example.com/")
+            k.SetValue("Title", "Example")
+            k.SetValue("Body", "A page")
+            k.SetValue("Tags", "web,news")
+        End Using
+        Using f = Open()
+            Assert.Equal({"http://example.com/", "Example", "A page", "web,news"}, Fields(f))
+            Assert.True(Ctl(f, "cmdGo").Enabled)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub GoEnablesOnlyWithAllFourFieldsAndASite()
+        Using f = Open()
+            Dim go = Ctl(f, "cmdGo")
+            Dim names = {"txtURL", "txtTitle", "txtDesc", "txtTags"}
+            For Each name In names
+                Assert.False(go.Enabled)
+                Ctl(f, name).Text = "x"
+            Next
+            Assert.True(go.Enabled)
+            For Each name In names
+                Ctl(f, name).Text = ""
+                Assert.False(go.Enabled)
+                Ctl(f, name).Text = "x"
+                Assert.True(go.Enabled)
+            Next
+            CType(Ctl(f, "lstMedia"), ListBox).SelectedIndex = -1
+            Assert.False(go.Enabled)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub GoAndDoubleClickSaveTheValuesForTheNextStart()
+        Using f = Open()
+            Fill(f, "http://example.com/", "Example", "A page", "web,news")
+            ' Backflip, the one site with a description limit.
+            CType(Ctl(f, "lstMedia"), ListBox).SelectedIndex = 18
+            CType(Ctl(f, "cmdGo"), Button).PerformClick()
+            Assert.Equal({"http://example.com/", "Example", "A page", "web,news"}, Saved())
+
+            ' A double-click on the site does what Go does.
+            Ctl(f, "txtTitle").Text = "Other"
+            GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Ctl(f, "lstMedia"), {EventArgs.Empty})
+            Assert.Equal("Other", Saved()(1))
+        End Using
+        Using f = Open()
+            Assert.Equal({"http://example.com/", "Other", "A page", "web,news"}, Fields(f))
+        End Using
+    End Sub
+
+    ' Presses the confirmation's button once it opens.
+    Private Shared Sub ClickClear(f As Form, answer As DialogResult)
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               For Each box As Form In Application.OpenForms
+                                   For Each b In box.Controls.OfType(Of Button)()
+                                       If box IsNot f AndAlso b.Text.Replace("&", "") = answer.ToString() Then t.Stop() : b.PerformClick() : Return
+                                   Next
+                               Next
+                           End Sub
+        t.Start()
+        CType(Ctl(f, "cmdClear"), Button).PerformClick()
+        t.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub ClearEmptiesTheFormOnlyWhenConfirmed()
+        Using f = Open()
+            Fill(f, "http://example.com/", "Example", "A page", "web,news")
+            CType(Ctl(f, "cmdGo"), Button).PerformClick()
+
+            ClickClear(f, DialogResult.No)
+            Assert.Equal({"http://example.com/", "Example", "A page", "web,news"}, Fields(f))
+
+            ClickClear(f, DialogResult.Yes)
+            Assert.Equal({"", "", "", ""}, Fields(f))
+            Assert.False(Ctl(f, "cmdGo").Enabled)
+            Assert.Equal({"http://example.com/", "Example", "A page", "web,news"}, Saved())
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TagsMenuCopiesTheThreeFormats()
+        Using f = Open()
+            Dim tags = Ctl(f, "txtTags")
+            tags.Text = "web,news"
+            Dim items = tags.ContextMenuStrip.Items
+            items("CopyToClipboardToolStripMenuItem").PerformClick()
+            Assert.Equal("web,news", Clipboard.GetText())
+            items("SpaceToClipboardToolStripMenuItem").PerformClick()
+            Assert.Equal("web news", Clipboard.GetText())
+            items("QuotesToClipboardToolStripMenuItem").PerformClick()
+            Assert.Equal("""web"" ""news""", Clipboard.GetText())
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub UrlTitleAndDescriptionSelectAllOnFocus()
+        Using f = Open()
+            For Each name In {"txtURL", "txtTitle", "txtDesc"}
+                Dim box = CType(Ctl(f, name), TextBox)
+                box.Text = "some text"
+                box.Select(0, 0)
+                Ctl(f, "txtTags").Focus()
+                box.Focus()
+                Application.DoEvents()
+                Assert.Equal(box.Text.Length, box.SelectionLength)
+            Next
+        End Using
+    End Sub
+End Class
