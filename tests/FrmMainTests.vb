@@ -26,11 +26,14 @@ Public Class FrmMainTests
         Return f.Controls.Find(name, True)(0)
     End Function
 
-    Private Shared Sub Fill(f As Form, url As String, title As String, desc As String, tags As String)
-        Ctl(f, "txtURL").Text = url
-        Ctl(f, "txtTitle").Text = title
-        Ctl(f, "txtDesc").Text = desc
-        Ctl(f, "txtTags").Text = tags
+    ' URL, title, description and tags of one page.
+    Shared ReadOnly Page As String() = {"http://example.com/", "Example", "A page", "web,news"}
+
+    Private Shared Sub Fill(f As Form)
+        Ctl(f, "txtURL").Text = Page(0)
+        Ctl(f, "txtTitle").Text = Page(1)
+        Ctl(f, "txtDesc").Text = Page(2)
+        Ctl(f, "txtTags").Text = Page(3)
     End Sub
 
     Private Shared Function Fields(f As Form) As String()
@@ -57,13 +60,13 @@ Public Class FrmMainTests
         End Using
 
         Using k = Registry.CurrentUser.CreateSubKey(KeyPath)
-            k.SetValue("Url", "http://example.com/")
-            k.SetValue("Title", "Example")
-            k.SetValue("Body", "A page")
-            k.SetValue("Tags", "web,news")
+            k.SetValue("Url", Page(0))
+            k.SetValue("Title", Page(1))
+            k.SetValue("Body", Page(2))
+            k.SetValue("Tags", Page(3))
         End Using
         Using f = Open()
-            Assert.Equal({"http://example.com/", "Example", "A page", "web,news"}, Fields(f))
+            Assert.Equal(Page, Fields(f))
             Assert.True(Ctl(f, "cmdGo").Enabled)
         End Using
     End Sub
@@ -92,11 +95,11 @@ Public Class FrmMainTests
     <Fact>
     Public Sub GoAndDoubleClickSaveTheValuesForTheNextStart()
         Using f = Open()
-            Fill(f, "http://example.com/", "Example", "A page", "web,news")
+            Fill(f)
             ' Backflip, the one site with a description limit.
             CType(Ctl(f, "lstMedia"), ListBox).SelectedIndex = 18
             CType(Ctl(f, "cmdGo"), Button).PerformClick()
-            Assert.Equal({"http://example.com/", "Example", "A page", "web,news"}, Saved())
+            Assert.Equal(Page, Saved())
 
             ' A double-click on the site does what Go does.
             Ctl(f, "txtTitle").Text = "Other"
@@ -126,16 +129,16 @@ Public Class FrmMainTests
     <Fact>
     Public Sub ClearEmptiesTheFormOnlyWhenConfirmed()
         Using f = Open()
-            Fill(f, "http://example.com/", "Example", "A page", "web,news")
+            Fill(f)
             CType(Ctl(f, "cmdGo"), Button).PerformClick()
 
             ClickClear(f, DialogResult.No)
-            Assert.Equal({"http://example.com/", "Example", "A page", "web,news"}, Fields(f))
+            Assert.Equal(Page, Fields(f))
 
             ClickClear(f, DialogResult.Yes)
             Assert.Equal({"", "", "", ""}, Fields(f))
             Assert.False(Ctl(f, "cmdGo").Enabled)
-            Assert.Equal({"http://example.com/", "Example", "A page", "web,news"}, Saved())
+            Assert.Equal(Page, Saved())
         End Using
     End Sub
 
