@@ -202,21 +202,22 @@ Public Class frmMain
         ' The template's placeholders are [[url]], [[title]], [[body]] and [[tags]]. Replace swaps
         ' every copy, so Furl, which uses [[body]] twice, gets the description in both places.
         sUrl = MediaList(nMedia).sUrl
-        sUrl = Replace(sUrl, "[[url]]", txtURL.Text)
-        sUrl = Replace(sUrl, "[[title]]", txtTitle.Text)
+        ' Each value is escaped, so an &, #, + or % in it stays inside its own parameter.
+        sUrl = Replace(sUrl, "[[url]]", Uri.EscapeDataString(txtURL.Text))
+        sUrl = Replace(sUrl, "[[title]]", Uri.EscapeDataString(txtTitle.Text))
 
         ' Limit body text to required limit
         If MediaList(nMedia).nTextLimit <> 0 Then
             ' Cut the description to the site's limit. Math.Min keeps Substring in range, so with
             ' a limit of 200 a 150-character description is kept whole and a 350-character one is
             ' cut to its first 200 characters.
-            sUrl = Replace(sUrl, "[[body]]", txtDesc.Text.Substring(0, Math.Min(txtDesc.Text.Length, MediaList(nMedia).nTextLimit)))
+            sUrl = Replace(sUrl, "[[body]]", Uri.EscapeDataString(txtDesc.Text.Substring(0, Math.Min(txtDesc.Text.Length, MediaList(nMedia).nTextLimit))))
         Else
-            sUrl = Replace(sUrl, "[[body]]", txtDesc.Text)
+            sUrl = Replace(sUrl, "[[body]]", Uri.EscapeDataString(txtDesc.Text))
         End If
 
         ' Depending on Media, format the tags as required
-        sUrl = Replace(sUrl, "[[tags]]", GetTags(txtTags.Text, MediaList(nMedia).TagType))
+        sUrl = Replace(sUrl, "[[tags]]", Uri.EscapeDataString(GetTags(txtTags.Text, MediaList(nMedia).TagType)))
 
         ' Remove any spaces - may not work in all forms
         sUrl = Replace(sUrl, " ", "%20")
@@ -254,8 +255,8 @@ Public Class frmMain
 
     ' Handle double click as same as clicking button
     Private Sub lstMedia_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles lstMedia.DoubleClick
-        ' A double-click does everything Go does, including saving the values.
-        cmdGo_Click(sender, e)
+        ' While Go is enabled, a double-click does everything Go does, including saving the values.
+        If cmdGo.Enabled Then cmdGo_Click(sender, e)
     End Sub
 
     ' Change go button status
@@ -267,9 +268,10 @@ Public Class frmMain
     ' Set progress to bar
     Private Sub WebBrowser1_ProgressChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.WebBrowserProgressChangedEventArgs) Handles WebBrowser1.ProgressChanged
         statusProgress.Minimum = 0
-        ' Maximum is set before Value so the new value is checked against this page's range.
+        ' Maximum is set before Value so the new value is kept within this page's range; the
+        ' -1 sent when a page is done shows as an empty bar.
         statusProgress.Maximum = CInt(e.MaximumProgress)
-        statusProgress.Value = CInt(e.CurrentProgress)
+        statusProgress.Value = Math.Max(0, Math.Min(CInt(e.CurrentProgress), statusProgress.Maximum))
     End Sub
 
     ' Set status text to message

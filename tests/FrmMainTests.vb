@@ -101,6 +101,14 @@ Public Class FrmMainTests
             CType(Ctl(f, "cmdGo"), Button).PerformClick()
             Assert.Equal(Page, Saved())
 
+            ' The pane reports -1 when a page is done, or a count past its maximum.
+            Dim bar = CType(CType(Ctl(f, "StatusStrip1"), StatusStrip).Items("statusProgress"), ToolStripProgressBar)
+            Dim progress = GetType(WebBrowser).GetMethod("OnProgressChanged", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            progress.Invoke(Ctl(f, "WebBrowser1"), {New WebBrowserProgressChangedEventArgs(-1, 100)})
+            Assert.Equal(0, bar.Value)
+            progress.Invoke(Ctl(f, "WebBrowser1"), {New WebBrowserProgressChangedEventArgs(150, 100)})
+            Assert.Equal(100, bar.Value)
+
             ' A double-click on the site does what Go does.
             Ctl(f, "txtTitle").Text = "Other"
             GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Ctl(f, "lstMedia"), {EventArgs.Empty})
