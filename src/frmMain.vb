@@ -25,10 +25,9 @@ Public Class frmMain
     End Sub
 
     ''' <summary>
-    ''' This handles the Clear button despite its name. It clears only the form. The saved registry
-    ''' values stay until Go is next pressed.
+    ''' Clears only the form. The saved registry values stay until Go is next pressed.
     ''' </summary>
-    Private Sub cmdExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdClear.Click
+    Private Sub cmdClear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdClear.Click
         ' Confirm clear request
         If MsgBox("Are you sure?", MsgBoxStyle.YesNo, "Social Poster") = MsgBoxResult.Yes Then
             ' Clearing a field fires TextChanged, which disables Go.
